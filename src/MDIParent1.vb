@@ -7,7 +7,7 @@ Public Class MDIParent1
         ds3 As New DataSet
 
     Private Sub MDIParent1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ConString = "Data Source=192.168.0.43;Initial Catalog=範例MES資料庫;Persist Security Info=True;User ID=<DB_USER>;Password=<DB_PASSWORD>;Max pool size = 200;Connection Timeout=0"
+        ConString = My.Settings.ConString
         Label1.Text = "執行檔版本號 : " & 版本
         If conn.State = ConnectionState.Closed Then
             conn.ConnectionString = ConString

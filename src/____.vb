@@ -10,7 +10,7 @@ Public Class 系統更新
         ' With the control box gone, Button1 is the only way to close the form.
         ControlBox = False
 
-        Target1 = "ftp://192.168.0.43:2121/0001/"
+        Target1 = My.Settings.Target1
         WebBrowser1.Url = New Uri(Target1)
         '讀取電腦資料夾
         If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then

@@ -17,6 +17,24 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=範例MES資料庫;Persist Security Info=True;User ID=<DB_USER>;Password=<DB_PASSWORD>;Max pool size = 200;Connection Timeout=0")>  _
+        Public ReadOnly Property ConString() As String
+            Get
+                Return CType(Me("ConString"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("ftp://127.0.0.1:2121/0001/")>  _
+        Public ReadOnly Property Target1() As String
+            Get
+                Return CType(Me("Target1"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

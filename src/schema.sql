@@ -1,0 +1,3 @@
+CREATE TABLE 版本號管理01 (系統認證版本號 NVARCHAR(20));
+CREATE TABLE 使用者權限管理表 (ID卡號 NVARCHAR(20), 職稱 NVARCHAR(20));
+INSERT INTO 版本號管理01 (系統認證版本號) VALUES ('2019120601');

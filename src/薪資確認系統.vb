@@ -1,0 +1,3 @@
+Public Class 薪資確認系統
+
+End Class
