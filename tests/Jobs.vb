@@ -108,10 +108,10 @@ Public Class Jobs
     Public Sub ModifyStoresVersionOnlyOverTheShownOne()
         Run(Sub()
                 Dim update = OpenUpdate()
-                update.TextBox2.Text = "2019120602"
+                update.TextBox2.Text = "2020010101"
                 update.Button2.PerformClick()
-                Assert.Equal("2019120602", Database("SELECT 系統認證版本號 FROM 版本號管理01"))
-                Assert.Equal("資料庫版本號 : 2019120602", update.Label3.Text)
+                Assert.Equal("2020010101", Database("SELECT 系統認證版本號 FROM 版本號管理01"))
+                Assert.Equal("資料庫版本號 : 2020010101", update.Label3.Text)
                 StoreVersion("2019120603")
                 update.TextBox2.Text = "2019120604"
                 update.Button2.PerformClick()
