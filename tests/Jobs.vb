@@ -79,7 +79,10 @@ Public Class Jobs
                 Next
                 Assert.Equal({"請刷卡登入", "該卡片持有人無權限操作，如有需求請通知主管。", "請刷卡登入", "請刷卡登入"}, Said)
                 Assert.Empty(Application.OpenForms.OfType(Of 系統更新))
-                Assert.NotNull(OpenUpdate())
+                Database("INSERT INTO 使用者權限管理表 (ID卡號, 職稱) VALUES (@p0, @p1)", "0008", "08主任")
+                Card = "0008"
+                main.Button4.PerformClick()
+                Assert.Single(Application.OpenForms.OfType(Of 系統更新))
             End Sub)
     End Sub
 
