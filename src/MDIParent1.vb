@@ -75,8 +75,8 @@ Public Class MDIParent1
             Exit Sub
         End If
         ' Only the first two characters count: "05" gives 5 and passes, "12" gives 12 and is
-        ' refused, and a non-numeric start gives 0.
-        If Val(Microsoft.VisualBasic.Left(登入人職稱, 2)) <= 8 Then
+        ' refused, and a title that does not start with a digit is refused.
+        If 登入人職稱 Like "#*" AndAlso Val(Microsoft.VisualBasic.Left(登入人職稱, 2)) <= 8 Then
             系統更新.Show()
         Else
             MsgBox("該卡片持有人無權限操作，如有需求請通知主管。")

@@ -54,10 +54,10 @@ Public Class 系統更新
         cmd.Parameters.Clear()
         cmd.Parameters.AddWithValue("@NewVersion", TextBox2.Text)
         ' Right takes the last 10 characters of the label, which must hold exactly the stored
-        ' version (e.g. "2018110801"); any other length fails to match, no row changes, and the
-        ' message still appears.
+        ' version (e.g. "2018110801"); any other length fails to match, no row changes, and 修改失敗
+        ' is shown instead of 修改完成.
         cmd.Parameters.AddWithValue("@OldVersion", Microsoft.VisualBasic.Right(Label3.Text, 10))
-        cmd.ExecuteNonQuery()
+        Dim 修改筆數 = cmd.ExecuteNonQuery()
         cmd.Parameters.Clear()
         conn.Close()
         '讀取資料庫查看版本號
@@ -74,6 +74,10 @@ Public Class 系統更新
             TextBox2.Text = dr("系統認證版本號")
         End If
         conn.Close()
-        MsgBox("修改完成")
+        If 修改筆數 = 0 Then
+            MsgBox("修改失敗")
+        Else
+            MsgBox("修改完成")
+        End If
     End Sub
 End Class

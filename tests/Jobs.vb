@@ -70,14 +70,16 @@ Public Class Jobs
     End Sub
 
     <Fact>
-    Public Sub UpdateLoginOpensOnlyForTitlesUpTo8()
+    Public Sub UpdateLoginOpensOnlyForTitlesFromDigitsUpTo8()
         Run(Sub()
                 Dim main = OpenMain()
-                For Each refused In {"0012", "9999", ""}
+                Database("INSERT INTO 使用者權限管理表 (ID卡號, 職稱) VALUES (@p0, @p1)", "0007", "組長")
+                For Each refused In {"0012", "0007", "9999", ""}
                     Card = refused
                     main.Button4.PerformClick()
                 Next
-                Assert.Equal({"請刷卡登入", "該卡片持有人無權限操作，如有需求請通知主管。", "請刷卡登入", "請刷卡登入"}, Said)
+                Dim refusal = "該卡片持有人無權限操作，如有需求請通知主管。"
+                Assert.Equal({"請刷卡登入", refusal, "請刷卡登入", refusal, "請刷卡登入", "請刷卡登入"}, Said)
                 Assert.Empty(Application.OpenForms.OfType(Of 系統更新))
                 Database("INSERT INTO 使用者權限管理表 (ID卡號, 職稱) VALUES (@p0, @p1)", "0008", "08主任")
                 Card = "0008"
@@ -120,7 +122,7 @@ Public Class Jobs
                 update.Button2.PerformClick()
                 Assert.Equal("2019120603", Database("SELECT 系統認證版本號 FROM 版本號管理01"))
                 Assert.Equal("2019120603", update.TextBox2.Text)
-                Assert.Equal({"修改完成", "修改完成"}, Said.Skip(2))
+                Assert.Equal({"修改完成", "修改失敗"}, Said.Skip(2))
             End Sub)
     End Sub
 

@@ -20,7 +20,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=範例MES資料庫;Persist Security Info=True;User ID=<DB_USER>;Password=<DB_PASSWORD>;Max pool size = 200;Connection Timeout=0")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=範例MES資料庫;Persist Security Info=True;User ID=<DB_USER>;Password=<DB_PASSWORD>;Max pool size = 200;Connection Timeout=15")>  _
         Public ReadOnly Property ConString() As String
             Get
                 Return CType(Me("ConString"),String)
